@@ -557,6 +557,21 @@ Partial Friend Class frmMain
             Throw
         End Try
     End Sub
+    Private Sub ReadDataViaBulkTransfer()
+        ' Starts an asynchronous read of the device's reply on the bulk IN pipe and returns at
+        ' once. GetReceivedBulkData ends the read and passes the reply on.
+        Try
+            Dim bytesToRead As UInt32 = 64 ' one full-speed bulk packet
+            Dim receivedData As Byte() = Nothing
+            Dim bytesRead As UInt32
+            Dim success As Boolean
+            Dim myReadFromDeviceDelegate As New ReadFromDeviceDelegate(AddressOf myWinUsbDevice.ReadViaBulkTransfer)
+
+            myReadFromDeviceDelegate.BeginInvoke(myWinUsbDevice.bulkInPipe, bytesToRead, receivedData, bytesRead, success, New AsyncCallback(AddressOf GetReceivedBulkData), myReadFromDeviceDelegate)
+        Catch ex As Exception
+            Throw
+        End Try
+    End Sub
     Private Sub Shutdown()
 
         Try
