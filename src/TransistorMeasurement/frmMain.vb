@@ -235,6 +235,11 @@ Partial Friend Class frmMain
             ' The search runs only while no device is known. A failed read or a removal clears
             ' myDeviceDetected, so the next send searches again.
             If Not (myDeviceDetected) Then
+                ' The handle and the notification registration of a lost device are released
+                ' before the search opens new ones.
+                myWinUsbDevice.CloseDeviceHandle()
+                myDeviceManagement.StopReceivingDeviceNotifications(deviceNotificationHandle)
+
                 ' ***
                 ' API call: FindDeviceFromGuid
 
@@ -472,7 +477,7 @@ Partial Friend Class frmMain
                     ' Enable the Send and Receive buttons.
                     cmdSendandReceiveViaBulkTransfers.Enabled = True
                     cmdSendCommand.Enabled = True
-                    cmdSendCommand.Enabled = True
+                    CmdTransistorMeasure.Enabled = True
                 End If
 
             ElseIf (m.WParam.ToInt32 = &H8004) Then ' DBT_DEVICEREMOVECOMPLETE
@@ -483,6 +488,7 @@ Partial Friend Class frmMain
                     frmMy.myDeviceDetected = False
                     cmdSendandReceiveViaBulkTransfers.Enabled = False
                     cmdSendCommand.Enabled = False
+                    CmdTransistorMeasure.Enabled = False
                 End If
             End If
             ScrollToBottomOfListBox()
@@ -652,8 +658,7 @@ Partial Friend Class frmMain
 
             measureData.State = MeasureSequenceData.SequenceState.Stanby
 
-            ' These fixed axis maxima are set after the saved ranges are loaded above. The graph
-            ' starts at 4.8 V and 660 mA until a range box changes.
+            ' The axis maxima follow the saved ranges loaded above.
             With grpMain.GraphPane
                 ' Set the Titles
                 .Title.Text = "トランジスタ特性計測"
@@ -668,7 +673,7 @@ Partial Friend Class frmMain
                 '最小値
                 .XAxis.Scale.Min = 0
                 '最大値
-                .XAxis.Scale.Max = 4.8
+                .XAxis.Scale.Max = MaxVceOut
 
 
                 ' 目盛内側
@@ -694,7 +699,7 @@ Partial Friend Class frmMain
                 ' マイナー目盛内側
                 .YAxis.MinorTic.IsInside = False
                 '最大値
-                .YAxis.Scale.Max = 660
+                .YAxis.Scale.Max = MaxIc
                 ' 格子
                 .YAxis.MajorGrid.Color = Color.White  ' 線色
                 .YAxis.MajorGrid.IsVisible = False
@@ -928,7 +933,8 @@ Partial Friend Class frmMain
 
                 Dim myCurve = grpMain.GraphPane.AddCurve("Ib=" & measureData.Out.Ib, list, Color.FromArgb(grayscale, grayscale, grayscale))
 
-                grpMain.GraphPane.CurveList.Reverse()
+                ' The newest curve moves to the front of the list, so it is drawn on top.
+                grpMain.GraphPane.CurveList.Move(grpMain.GraphPane.CurveList.Count - 1, -grpMain.GraphPane.CurveList.Count)
 
                 myCurve.Line.Width = 3
                 myCurve.Line.IsSmooth = True
