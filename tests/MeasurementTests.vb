@@ -66,6 +66,29 @@ Public Class MeasurementTests
                          form.CmdTransistorMeasure.PerformClick()
                          Assert.Equal(10, curves.Count)
                          Assert.True(SendButtonsEnabled(form))
+
+                         ' A reply that can't be parsed fails the sweep. Should the sweep wait for it
+                         ' instead, the timer mends the board and answers once, so the test ends.
+                         form.txtStepIb.Text = "1"
+                         Dim waited As Boolean = False
+                         Environment.SetEnvironmentVariable("TRANSISTOR_BOARD", "garbled")
+                         Using rescue As New Timer With {.Interval = 3000}
+                             AddHandler rescue.Tick, Sub()
+                                                         rescue.Stop()
+                                                         waited = True
+                                                         Environment.SetEnvironmentVariable("TRANSISTOR_BOARD", Nothing)
+                                                         form.AnalizeReceiveData("$000000%")
+                                                     End Sub
+                             rescue.Start()
+                             Try
+                                 form.CmdTransistorMeasure.PerformClick()
+                             Finally
+                                 Environment.SetEnvironmentVariable("TRANSISTOR_BOARD", Nothing)
+                             End Try
+                         End Using
+                         Assert.False(waited)
+                         Assert.Equal("The reply could not be parsed.", LastResult(form))
+                         WaitUntil(Function() SendButtonsEnabled(form))
                      End Sub)
     End Sub
 

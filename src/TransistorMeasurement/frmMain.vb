@@ -156,8 +156,8 @@ Partial Friend Class frmMain
     ' *********************DECLARE VARIABLES AND OBJECTS*********************************
     Private Structure MeasureSequenceData
         ''' <summary>
-        ''' WaitAnswer is set by measureOneSession. A parsed reply moves it to Ready and a failed
-        ''' read to Fail. Stanby is restored when a sweep ends.
+        ''' WaitAnswer is set by measureOneSession. A parsed reply moves it to Ready, and a failed
+        ''' read or a reply that cannot be parsed to Fail. Stanby is restored when a sweep ends.
         ''' </summary>
         Public Enum SequenceState As Short
             Stanby = 0 '待機
@@ -360,6 +360,11 @@ Partial Friend Class frmMain
                     MyMarshalToForm("AddItemToListBox", receivedText)
                 End If
                 AnalizeReceiveData(receivedText)
+                ' A reply that cannot be parsed leaves a sweep waiting; it fails the wait instead.
+                If measureData.State = MeasureSequenceData.SequenceState.WaitAnswer Then
+                    MyMarshalToForm("AddItemToListBox", "The reply could not be parsed.")
+                    measureData.State = MeasureSequenceData.SequenceState.Fail
+                End If
             Else
                 MyMarshalToForm("AddItemToListBox", "The attempt to read bulk data has failed.")
                 myDeviceDetected = False

@@ -61,6 +61,8 @@ Friend NotInheritable Class WinUsbDevice
         Dim vce As Double = codes(1) * FullScaleVceOut / 255
         Dim ic As Double = Hfe * ib * (1 - Math.Exp(-vce / Vknee))
         Dim reply As String = "$" & AdCode(ic / FullScaleIc).ToString("X3") & AdCode(vce / FullScaleVceIn).ToString("X3") & "%"
+        ' With TRANSISTOR_BOARD "garbled" the replies lose their closing "%" on the way.
+        If Environment.GetEnvironmentVariable("TRANSISTOR_BOARD") = "garbled" Then reply = reply.TrimEnd("%"c)
         SyncLock replies
             replies.Enqueue(New KeyValuePair(Of DateTime, Byte())(DateTime.UtcNow.AddMilliseconds(codes(2)), Encoding.ASCII.GetBytes(reply)))
             Monitor.PulseAll(replies)
