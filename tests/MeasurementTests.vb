@@ -77,7 +77,7 @@ Public Class MeasurementTests
                                                          rescue.Stop()
                                                          waited = True
                                                          Environment.SetEnvironmentVariable("TRANSISTOR_BOARD", Nothing)
-                                                         form.AnalizeReceiveData("$000000%")
+                                                         form.AnalyzeReceiveData("$000000%")
                                                      End Sub
                              rescue.Start()
                              Try

@@ -110,7 +110,7 @@ Partial Friend Class frmMain
         Set(ByVal value As Double)
             MaxIbValue = value
             ' This re-runs the Ib handler so the hex code and error follow the new full scale.
-            OnChnagedIb(Me, Nothing)
+            OnChangedIb(Me, Nothing)
         End Set
     End Property
     Private MaxVceOutValue As Double
@@ -193,7 +193,7 @@ Partial Friend Class frmMain
     ' --------------------------------ACCESS FORM-------------------------------------
     ' Access form synchronization for incoming reply data
     ' ***********************************************************************************
-    Public Delegate Sub AnalizeReceiveDataDelegate(ByVal receiveText As String)
+    Public Delegate Sub AnalyzeReceiveDataDelegate(ByVal receiveText As String)
     Private Delegate Sub MarshalToForm(ByVal action As String, ByVal textToAdd As String)
     ' ************************************************************************************
     ' Performs the requested action on the form's controls.
@@ -359,7 +359,7 @@ Partial Friend Class frmMain
                     MyMarshalToForm("AddItemToListBox", "Data received via bulk transfer:")
                     MyMarshalToForm("AddItemToListBox", receivedText)
                 End If
-                AnalizeReceiveData(receivedText)
+                AnalyzeReceiveData(receivedText)
                 ' A reply that cannot be parsed leaves a sweep waiting; it fails the wait instead.
                 If measureData.State = MeasureSequenceData.SequenceState.WaitAnswer Then
                     MyMarshalToForm("AddItemToListBox", "The reply could not be parsed.")
@@ -387,12 +387,12 @@ Partial Friend Class frmMain
         '----------------------------------------------------------------------------------
     End Sub
     '----------------------------------------------------------------------------------
-    Public Sub AnalizeReceiveData(ByVal receiveText As String)
+    Public Sub AnalyzeReceiveData(ByVal receiveText As String)
 
         ' Me.Invoke runs this on the UI thread and blocks the read callback until it returns. The
         ' State check after the call in GetReceivedBulkData therefore already sees Ready for a
         ' sweep reply.
-        If Me.InvokeRequired Then Me.Invoke(New AnalizeReceiveDataDelegate(AddressOf AnalizeReceiveData), New Object() {receiveText}) : Exit Sub
+        If Me.InvokeRequired Then Me.Invoke(New AnalyzeReceiveDataDelegate(AddressOf AnalyzeReceiveData), New Object() {receiveText}) : Exit Sub
 
         Dim spos As Integer = InStr(receiveText, "$")
         Dim epos As Integer = InStr(receiveText, "%")
@@ -744,7 +744,7 @@ Partial Friend Class frmMain
         End Try
     End Sub
 #Region "Form controll Event"
-    Private Sub OnChnagedIb(sender As Object, e As EventArgs) Handles txtIb.TextChanged
+    Private Sub OnChangedIb(sender As Object, e As EventArgs) Handles txtIb.TextChanged
         Try
             ' Text that does not parse as a Double makes the value 0.
             valIb = CDbl(txtIb.Text)
@@ -969,7 +969,7 @@ Partial Friend Class frmMain
         Dim bytesSent As Byte()
         Dim status As Boolean
 
-        ' Writing these boxes fires OnChnagedIb and OnChangedVceOut, which refresh txtIbHex and
+        ' Writing these boxes fires OnChangedIb and OnChangedVceOut, which refresh txtIbHex and
         ' txtVceOutHex. The frame below reads those hex boxes, so these two lines must come first.
         txtIb.Text = measureData.Out.Ib
         txtVceOut.Text = measureData.Out.Vce
