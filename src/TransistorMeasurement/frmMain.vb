@@ -360,11 +360,6 @@ Partial Friend Class frmMain
                     MyMarshalToForm("AddItemToListBox", receivedText)
                 End If
                 AnalyzeReceiveData(receivedText)
-                ' A reply that cannot be parsed leaves a sweep waiting; it fails the wait instead.
-                If measureData.State = MeasureSequenceData.SequenceState.WaitAnswer Then
-                    MyMarshalToForm("AddItemToListBox", "The reply could not be parsed.")
-                    measureData.State = MeasureSequenceData.SequenceState.Fail
-                End If
             Else
                 MyMarshalToForm("AddItemToListBox", "The attempt to read bulk data has failed.")
                 myDeviceDetected = False
@@ -422,6 +417,12 @@ Partial Friend Class frmMain
                     End If
                 End If
             End If
+        End If
+        ' A reply that cannot be parsed leaves a sweep waiting; it fails the wait instead. This is
+        ' decided here on the UI thread, before the sweep can go on to its next point.
+        If measureData.State = MeasureSequenceData.SequenceState.WaitAnswer Then
+            lstResults.Items.Add("The reply could not be parsed.")
+            measureData.State = MeasureSequenceData.SequenceState.Fail
         End If
     End Sub
 
