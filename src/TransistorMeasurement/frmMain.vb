@@ -431,7 +431,6 @@ Partial Friend Class frmMain
     ' Display information about the app in the main form
     ' ***********************************************************************************
     Private Sub InitializeDisplay()
-        Dim myEvent As String = ""
         Try
             If (myWinUsbDevice.IsWindowsXpOrLater() = False) Then
                 lstResults.Items.Add("The operating system is not Windows XP or later.")
@@ -965,7 +964,6 @@ Partial Friend Class frmMain
 
         ' ***
         Dim bytesWritten As UInt32
-        Dim myEvent As String = ""
         Dim EncodedText As ASCIIEncoding = New ASCIIEncoding
         Dim bytesSent As Byte()
         Dim status As Boolean
@@ -988,8 +986,7 @@ Partial Friend Class frmMain
 
         ' A failed write is only logged; the read is still started and the wait loop still runs.
         If Not status Then
-            myEvent = "Bulk OUT transfer failed."
-            AccessForm("AddItemToListBox", myEvent)
+            AccessForm("AddItemToListBox", "Bulk OUT transfer failed.")
         End If
 
         ' Setup Fetch Data 
